@@ -61,15 +61,16 @@ Public Class Form1Tests
         Assert.Equal("Stop", form.btGo.Text)
         Assert.Equal({"0", "0", "0", "0"}, {form.tbPingSent.Text, form.tbPingsReceived.Text, form.tbNumConsecutiveFails.Text, form.tbMaxConsecutiveFails.Text})
         form.tbNumConsecutiveFails.Text = "5"
-        PumpUntil(Function() form.tbPingSent.Text = "2")
-        Assert.Equal("2", form.tbPingsReceived.Text)
+        PumpUntil(Function() Val(form.tbPingSent.Text) >= 2)
+        Assert.Equal(form.tbPingSent.Text, form.tbPingsReceived.Text)
         Assert.Equal("0", form.tbNumConsecutiveFails.Text)
 
         form.btGo.PerformClick()
         Assert.Equal("Start", form.btGo.Text)
+        Dim sent = form.tbPingSent.Text
         Dim stoppedAt = DateTime.Now.AddMilliseconds(500)
         PumpUntil(Function() DateTime.Now > stoppedAt)
-        Assert.Equal("2", form.tbPingSent.Text)
+        Assert.Equal(sent, form.tbPingSent.Text)
 
         ' A second Start of the same host resets the counters but lists the host only once.
         form.btGo.PerformClick()
