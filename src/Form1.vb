@@ -6,8 +6,13 @@ Public Class Form1
         tbPingSent.Text += 1
 
         ' This runs on the UI thread, so the form is blocked until a reply arrives or the ping
-        ' times out.
-        If My.Computer.Network.Ping(cbHostToPing.Text) Then
+        ' times out. A host that cannot be resolved, or no network, throws: that counts as a failure.
+        Dim replied As Boolean = False
+        Try
+            replied = My.Computer.Network.Ping(cbHostToPing.Text)
+        Catch
+        End Try
+        If replied Then
             tbPingsReceived.Text += 1
             tbNumConsecutiveFails.Text = 0
         Else

@@ -96,6 +96,12 @@ Public Class Form1Tests
         form.Timer1.Enabled = True
         PumpUntil(Function() form.tbPingSent.Text = "2")
         Assert.Equal({"11", "20"}, {form.tbNumConsecutiveFails.Text, form.tbMaxConsecutiveFails.Text})
+
+        ' A host name that cannot be resolved counts as one more failure.
+        form.cbHostToPing.Text = "no.such.host.invalid"
+        form.Timer1.Enabled = True
+        PumpUntil(Function() form.tbPingSent.Text = "3")
+        Assert.Equal({"0", "12"}, {form.tbPingsReceived.Text, form.tbNumConsecutiveFails.Text})
     End Sub
 
     <Fact>
