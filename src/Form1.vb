@@ -60,7 +60,7 @@ Public Class Form1
 
     End Sub
 
-    Function getNetworkInterfaces()
+    Function getGatewayAddress()
         Try
             Dim pNetworkInterfaces = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
             Dim pIpProperties As System.Net.NetworkInformation.IPInterfaceProperties = Nothing
@@ -80,7 +80,7 @@ Public Class Form1
     End Function
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        cbHostToPing.Text = getNetworkInterfaces()
+        cbHostToPing.Text = getGatewayAddress()
 
         Try
             Dim strArr() As String

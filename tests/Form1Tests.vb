@@ -48,7 +48,7 @@ Public Class Form1Tests
 
         Dim form = OpenForm()
 
-        Assert.Equal(form.getNetworkInterfaces(), form.cbHostToPing.Text)
+        Assert.Equal(form.getGatewayAddress(), form.cbHostToPing.Text)
         Assert.Equal({"a.example", "b.example"}, Listed(form).OrderBy(Function(host) host))
     End Sub
 
